@@ -105,13 +105,10 @@ Public Class CGroupBox
     End Sub
 
     Private Sub CGroupBox_ControlAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Me.ControlAdded
-        Dim c As Control
+        Dim c As Control = e.Control
 
-        ' Every current child, not just the new one, is appended to _Items.
-        For Each c In Me.Controls
-            _Items.Add(c)
-            If c.Name = "TBox" Then c.BringToFront()
-        Next
+        _Items.Add(c)
+        If c.Name = "TBox" Then c.BringToFront()
     End Sub
 
     Private Sub CGroupBox_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
