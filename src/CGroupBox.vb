@@ -102,6 +102,7 @@ Public Class CGroupBox
         End If
 
         Me.Invalidate()
+        MyBase.OnSizeChanged(e)
     End Sub
 
     Private Sub CGroupBox_ControlAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Me.ControlAdded
@@ -135,6 +136,7 @@ Public Class CGroupBox
         gr.DrawLine(Pens.White, TekenArea.X, TekenArea.Bottom - 1, TekenArea.Right, TekenArea.Bottom - 1)
         gr.DrawLine(Pens.White, TekenArea.Right - 1, TekenArea.Bottom - 1, TekenArea.Right - 1, TekenArea.Y + 5)
         gr.DrawLine(Pens.White, TekenArea.Right - 3, TekenArea.Y + 6, TekenArea.X + i, TekenArea.Y + 6)
+        p.Dispose()
 
 
     End Sub

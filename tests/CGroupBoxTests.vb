@@ -44,9 +44,15 @@ Public Class CGroupBoxTests
     Public Sub HeightRulesWhileOpenAndWhileFolded()
         Dim box As New CGroupBox
         box.IngeklaptHoogte = 20
+        Dim btn As New Button With {.Top = 70, .Height = 20, .Anchor = AnchorStyles.Bottom}
+        box.Controls.Add(btn)
+        Dim resized As Integer = 0
+        AddHandler box.Resize, Sub(s, e) resized += 1
 
         box.Height = 150
         Assert.Equal(150, box.VolledigeHoogte)
+        Assert.Equal(120, btn.Top)
+        Assert.Equal(1, resized)
         box.Inklappen = True
         box.Height = 60
         Assert.Equal(20, box.Height)
