@@ -115,11 +115,9 @@ Public Class CGroupBox
     Private Sub CGroupBox_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
         Dim gr As Graphics = e.Graphics
-        Dim TekenArea As New Rectangle
-        TekenArea = ClientRectangle
+        Dim TekenArea As Rectangle = ClientRectangle
 
-        Dim c As Color = Color.FromKnownColor(KnownColor.Gray)
-        Dim p As New Pen(c)
+        Dim p As New Pen(Color.FromKnownColor(KnownColor.Gray))
 
         ' The top edge leaves a gap from X+8 to X+i for the toggle and caption.
         Dim i As Integer = 41
