@@ -119,21 +119,21 @@ Public Class CGroupBox
 
         Dim p As New Pen(Color.FromKnownColor(KnownColor.Gray))
 
-        ' The top edge leaves a gap from X+8 to X+i for the toggle and caption.
-        Dim i As Integer = 41
+        ' The top edge leaves a gap from X+8 to X+OpeningEinde for the toggle and caption.
+        Dim OpeningEinde As Integer = 41
 
         gr.DrawLine(p, TekenArea.X + 8, TekenArea.Y + 5, TekenArea.X, TekenArea.Y + 5)
         gr.DrawLine(p, TekenArea.X, TekenArea.Y + 5, TekenArea.X, TekenArea.Bottom - 2)
         gr.DrawLine(p, TekenArea.X, TekenArea.Bottom - 2, TekenArea.Right - 1, TekenArea.Bottom - 2)
         gr.DrawLine(p, TekenArea.Right - 2, TekenArea.Bottom - 2, TekenArea.Right - 2, TekenArea.Y + 5)
-        gr.DrawLine(p, TekenArea.Right - 2, TekenArea.Y + 5, TekenArea.X + i, TekenArea.Y + 5)
+        gr.DrawLine(p, TekenArea.Right - 2, TekenArea.Y + 5, TekenArea.X + OpeningEinde, TekenArea.Y + 5)
 
         ' The white lines run one pixel inside or below the gray ones.
         gr.DrawLine(Pens.White, TekenArea.X + 8, TekenArea.Y + 6, TekenArea.X + 1, TekenArea.Y + 6)
         gr.DrawLine(Pens.White, TekenArea.X + 1, TekenArea.Y + 6, TekenArea.X + 1, TekenArea.Bottom - 3)
         gr.DrawLine(Pens.White, TekenArea.X, TekenArea.Bottom - 1, TekenArea.Right, TekenArea.Bottom - 1)
         gr.DrawLine(Pens.White, TekenArea.Right - 1, TekenArea.Bottom - 1, TekenArea.Right - 1, TekenArea.Y + 5)
-        gr.DrawLine(Pens.White, TekenArea.Right - 3, TekenArea.Y + 6, TekenArea.X + i, TekenArea.Y + 6)
+        gr.DrawLine(Pens.White, TekenArea.Right - 3, TekenArea.Y + 6, TekenArea.X + OpeningEinde, TekenArea.Y + 6)
         p.Dispose()
 
 
